@@ -147,7 +147,6 @@ Public Class frmSK0310
 
         'タグ用担当者取得
         Call subTANTO_Get(False)
-        CntHP.mcntHP_NAME(8) = glngIni担当者.ToString
         ' This does not exit until the header holds a staff code above 0.
         Do While CLng(CntHP.mcntHP_NAME(8)) <= 0
             Call subTANTO_Get(False)
@@ -509,7 +508,7 @@ Public Class frmSK0310
         Dim strMsg As String = ""
         Dim strPortNum As String
         Dim strSendData(12) As String
-        Dim Rtn As Boolean
+        Dim Rtn As Integer
 
         If gblnIni実行chk = True Then
             strMsg = "選択されたタグを発行します。よろしいですか？　"

@@ -44,6 +44,7 @@ Module modSK0310
     Public gintIni伝票変更Pass As Integer                 '発注変更Pass  0:しない、１：する               ADD 2014/02/17
     Public gintIni伝票削除Pass As Integer                 '発注削除Pass  0:しない、１：する               ADD 2014/02/17
     Public gintIni下代表示 As Integer                   '下代表示      0:しない、１：する               ADD 2015/01/14
+    Public gintIniｼｽﾃﾑ月 As Integer                    'システム月（yyyymm）　未取得は 0
     '-------------------
 
 #Region "帳票印刷基本定数定義"

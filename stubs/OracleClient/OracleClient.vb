@@ -1,0 +1,239 @@
+'******************************************************************************************
+' Oracle クライアント（System.Data.OracleClient）の代替スタブです。
+' 本物の Oracle サーバーはこの環境で用意できないため、MySqlConnector を通して
+' MariaDB（sql_mode=ORACLE）へ処理を渡します。プロジェクトが使うメンバーのみを持ちます。
+' SQL 中の :名前 のパラメータは MySqlConnector の @名前 へ置き換えて渡します。
+'******************************************************************************************
+Imports System.Data
+Imports System.Data.Common
+Imports MySqlConnector
+
+Namespace System.Data.OracleClient
+
+    Public NotInheritable Class OracleConnection
+        Implements IDisposable
+
+        Friend ReadOnly mcnn As New MySqlConnection
+
+        Public Property ConnectionString As String
+            Get
+                Return mcnn.ConnectionString
+            End Get
+            Set(value As String)
+                mcnn.ConnectionString = value
+            End Set
+        End Property
+
+        Public ReadOnly Property State As ConnectionState
+            Get
+                Return mcnn.State
+            End Get
+        End Property
+
+        Public Sub Open()
+            mcnn.Open()
+        End Sub
+
+        Public Sub Close()
+            mcnn.Close()
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            mcnn.Dispose()
+        End Sub
+    End Class
+
+    Public NotInheritable Class OracleParameterCollection
+        Friend ReadOnly mcmd As MySqlCommand
+
+        Friend Sub New(cmd As MySqlCommand)
+            mcmd = cmd
+        End Sub
+
+        ''' <summary>名前の先頭の : は省略できます。</summary>
+        Public Sub AddWithValue(parameterName As String, value As Object)
+            mcmd.Parameters.AddWithValue("@" & parameterName.TrimStart(":"c), value)
+        End Sub
+
+        Public Sub Clear()
+            mcmd.Parameters.Clear()
+        End Sub
+    End Class
+
+    Public NotInheritable Class OracleCommand
+        Implements IDisposable
+
+        Private ReadOnly mcmd As New MySqlCommand
+        Private mcnnOra As OracleConnection
+        Private mstrText As String = ""
+        Public ReadOnly Property Parameters As New OracleParameterCollection(mcmd)
+
+        Public Property CommandText As String
+            Get
+                Return mstrText
+            End Get
+            Set(value As String)
+                mstrText = value
+                mcmd.CommandText = fncToMySql(value)
+            End Set
+        End Property
+
+        Public Property Connection As OracleConnection
+            Get
+                Return mcnnOra
+            End Get
+            Set(value As OracleConnection)
+                mcnnOra = value
+                mcmd.Connection = If(value Is Nothing, Nothing, value.mcnn)
+            End Set
+        End Property
+
+        Public Function ExecuteReader() As OracleDataReader
+            Return New OracleDataReader(mcmd.ExecuteReader())
+        End Function
+
+        Public Function ExecuteNonQuery() As Integer
+            Return mcmd.ExecuteNonQuery()
+        End Function
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            mcmd.Dispose()
+        End Sub
+
+        ''' <summary>引用符の外にある :名前 を @名前 にします。</summary>
+        Private Shared Function fncToMySql(strSQL As String) As String
+            If strSQL Is Nothing Then Return ""
+            Dim strParts() As String = strSQL.Split("'"c)
+            For intI As Integer = 0 To strParts.Length - 1 Step 2
+                strParts(intI) = Text.RegularExpressions.Regex.Replace(strParts(intI), ":(\w+)", "@$1")
+            Next
+            Return String.Join("'", strParts)
+        End Function
+    End Class
+
+    ''' <summary>MySqlDataReader をそのまま包みます（DataTable.Load が使うメンバー）。</summary>
+    Public NotInheritable Class OracleDataReader
+        Inherits DbDataReader
+
+        Private ReadOnly mdr As MySqlDataReader
+
+        Friend Sub New(dr As MySqlDataReader)
+            mdr = dr
+        End Sub
+
+        Public Overrides ReadOnly Property Depth As Integer
+            Get
+                Return mdr.Depth
+            End Get
+        End Property
+        Public Overrides ReadOnly Property FieldCount As Integer
+            Get
+                Return mdr.FieldCount
+            End Get
+        End Property
+        Public Overrides ReadOnly Property HasRows As Boolean
+            Get
+                Return mdr.HasRows
+            End Get
+        End Property
+        Public Overrides ReadOnly Property IsClosed As Boolean
+            Get
+                Return mdr.IsClosed
+            End Get
+        End Property
+        Public Overrides ReadOnly Property RecordsAffected As Integer
+            Get
+                Return mdr.RecordsAffected
+            End Get
+        End Property
+        Default Public Overrides ReadOnly Property Item(ordinal As Integer) As Object
+            Get
+                Return mdr(ordinal)
+            End Get
+        End Property
+        Default Public Overrides ReadOnly Property Item(name As String) As Object
+            Get
+                Return mdr(name)
+            End Get
+        End Property
+        Public Overrides Sub Close()
+            mdr.Close()
+        End Sub
+        Public Overrides Function GetSchemaTable() As DataTable
+            Return mdr.GetSchemaTable()
+        End Function
+        Public Overrides Function NextResult() As Boolean
+            Return mdr.NextResult()
+        End Function
+        Public Overrides Function Read() As Boolean
+            Return mdr.Read()
+        End Function
+        Public Overrides Function GetBoolean(ordinal As Integer) As Boolean
+            Return mdr.GetBoolean(ordinal)
+        End Function
+        Public Overrides Function GetByte(ordinal As Integer) As Byte
+            Return mdr.GetByte(ordinal)
+        End Function
+        Public Overrides Function GetBytes(ordinal As Integer, dataOffset As Long, buffer() As Byte, bufferOffset As Integer, length As Integer) As Long
+            Return mdr.GetBytes(ordinal, dataOffset, buffer, bufferOffset, length)
+        End Function
+        Public Overrides Function GetChar(ordinal As Integer) As Char
+            Return mdr.GetChar(ordinal)
+        End Function
+        Public Overrides Function GetChars(ordinal As Integer, dataOffset As Long, buffer() As Char, bufferOffset As Integer, length As Integer) As Long
+            Return mdr.GetChars(ordinal, dataOffset, buffer, bufferOffset, length)
+        End Function
+        Public Overrides Function GetDataTypeName(ordinal As Integer) As String
+            Return mdr.GetDataTypeName(ordinal)
+        End Function
+        Public Overrides Function GetDateTime(ordinal As Integer) As Date
+            Return mdr.GetDateTime(ordinal)
+        End Function
+        Public Overrides Function GetDecimal(ordinal As Integer) As Decimal
+            Return mdr.GetDecimal(ordinal)
+        End Function
+        Public Overrides Function GetDouble(ordinal As Integer) As Double
+            Return mdr.GetDouble(ordinal)
+        End Function
+        Public Overrides Function GetEnumerator() As IEnumerator
+            Return mdr.GetEnumerator()
+        End Function
+        Public Overrides Function GetFieldType(ordinal As Integer) As Type
+            Return mdr.GetFieldType(ordinal)
+        End Function
+        Public Overrides Function GetFloat(ordinal As Integer) As Single
+            Return mdr.GetFloat(ordinal)
+        End Function
+        Public Overrides Function GetGuid(ordinal As Integer) As Guid
+            Return mdr.GetGuid(ordinal)
+        End Function
+        Public Overrides Function GetInt16(ordinal As Integer) As Short
+            Return mdr.GetInt16(ordinal)
+        End Function
+        Public Overrides Function GetInt32(ordinal As Integer) As Integer
+            Return mdr.GetInt32(ordinal)
+        End Function
+        Public Overrides Function GetInt64(ordinal As Integer) As Long
+            Return mdr.GetInt64(ordinal)
+        End Function
+        Public Overrides Function GetName(ordinal As Integer) As String
+            Return mdr.GetName(ordinal)
+        End Function
+        Public Overrides Function GetOrdinal(name As String) As Integer
+            Return mdr.GetOrdinal(name)
+        End Function
+        Public Overrides Function GetString(ordinal As Integer) As String
+            Return mdr.GetString(ordinal)
+        End Function
+        Public Overrides Function GetValue(ordinal As Integer) As Object
+            Return mdr.GetValue(ordinal)
+        End Function
+        Public Overrides Function GetValues(values() As Object) As Integer
+            Return mdr.GetValues(values)
+        End Function
+        Public Overrides Function IsDBNull(ordinal As Integer) As Boolean
+            Return mdr.IsDBNull(ordinal)
+        End Function
+    End Class
+
+End Namespace

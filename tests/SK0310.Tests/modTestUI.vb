@@ -1,0 +1,119 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Runtime.InteropServices
+Imports System.Threading
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' 試験の共通処理。プログラムを試験フォルダの SK0310.exe として起動した形にし（設定は INI\ から）、
+''' 画面は専用の UI スレッドで動かします。キー入力は xdotool（実際の X のキー）で送ります。
+''' タグプリンターの代替（stubs/printer.sh）を COM1 に起動し、届いたデータは COM1.out に残ります。
+''' </summary>
+Friend Module modTestUI
+
+    <DllImport("__Internal")>
+    Private Function mono_runtime_set_main_args(ByVal argc As Integer, ByVal argv() As String) As Integer
+    End Function
+
+    Friend ReadOnly gstrBinDir As String = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c)
+    Friend ReadOnly gstrRoot As String = Path.GetFullPath(Path.Combine(gstrBinDir, "../../../../.."))
+    Friend ReadOnly gstrPrinterOut As String = Path.Combine(gstrBinDir, "COM1.out")
+
+    Private mctlUI As Control
+    Private mprcPrinter As Process
+
+    Private Sub subInit()
+
+        If mctlUI IsNot Nothing Then Return
+
+        ' Application.StartupPath を試験フォルダにする（mono SK0310.exe で起動した時と同じ）
+        mono_runtime_set_main_args(1, {Path.Combine(gstrBinDir, "SK0310.exe")})
+
+        mprcPrinter = Process.Start(New ProcessStartInfo("sh", String.Format("""{0}/stubs/printer.sh"" ""{1}"" 1", gstrRoot, gstrBinDir)) With {.UseShellExecute = False})
+        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() If Not mprcPrinter.HasExited Then mprcPrinter.Kill()
+        subWaitFor(Function() File.Exists(Path.Combine(gstrBinDir, "COM1")))
+
+        Dim evtReady As New ManualResetEvent(False)
+        Dim thdUI As New Thread(Sub()
+                                    mctlUI = New Control
+                                    mctlUI.CreateControl()
+                                    evtReady.Set()
+                                    Application.Run()
+                                End Sub)
+        thdUI.IsBackground = True
+        thdUI.SetApartmentState(ApartmentState.STA)
+        thdUI.Start()
+        evtReady.WaitOne()
+
+    End Sub
+
+    ''' <summary>UI スレッドで実行して結果を返します。</summary>
+    Friend Function fncUI(Of T)(ByVal fnc As Func(Of T)) As T
+        subInit()
+        Return DirectCast(mctlUI.Invoke(fnc), T)
+    End Function
+
+    Friend Sub subUI(ByVal act As Action)
+        subInit()
+        mctlUI.Invoke(act)
+    End Sub
+
+    ''' <summary>UI スレッドで開始だけします（ダイアログを開く処理など）。終了は EndInvoke で待ちます。</summary>
+    Friend Function fncUIBegin(ByVal act As Action) As IAsyncResult
+        subInit()
+        Return mctlUI.BeginInvoke(act)
+    End Function
+
+    Friend Sub subUIEnd(ByVal ar As IAsyncResult)
+        mctlUI.EndInvoke(ar)
+    End Sub
+
+    Friend Sub subWaitFor(ByVal fnc As Func(Of Boolean), Optional ByVal intMs As Integer = 10000)
+        Dim sw As Stopwatch = Stopwatch.StartNew
+        Do Until fnc()
+            If sw.ElapsedMilliseconds > intMs Then Throw New TimeoutException("待ち時間を超えました")
+            Thread.Sleep(50)
+        Loop
+    End Sub
+
+    ''' <summary>メイン画面（既定のインスタンス）。未表示なら表示し、起動処理（Timer1）の終了を待ちます。</summary>
+    Friend Function fncMain() As frmSK0310
+        Dim frm As frmSK0310 = fncUI(Function() SK0310.My.MyProject.Forms.frmSK0310)
+        If Not fncUI(Function() frm.Visible) Then
+            subUI(Sub() frm.Show())
+            subWaitFor(Function() fncUI(Function() Not frm.Timer1.Enabled AndAlso frm.CntFP.mcntFPstrMsg = "検索条件：　発注／仕入を指定して下さい"))
+        End If
+        Return frm
+    End Function
+
+    ''' <summary>xdotool で実際のキーを送ります（例 "5", "Tab", "shift+F1"）。UI の処理を待ちます。</summary>
+    Friend Sub subKeys(ByVal ParamArray aryKey() As String)
+        Using prc As Process = Process.Start(New ProcessStartInfo("xdotool", "key --delay 50 " & String.Join(" ", aryKey)) With {.UseShellExecute = False})
+            prc.WaitForExit()
+        End Using
+        subIdle()
+    End Sub
+
+    ''' <summary>UI スレッドのメッセージ処理が一巡するまで待ちます。</summary>
+    Friend Sub subIdle()
+        Thread.Sleep(300)
+        subUI(Sub() Application.DoEvents())
+    End Sub
+
+    ''' <summary>開いているメッセージボックスを待ち、その文を返して、指定のボタンを押します。</summary>
+    Friend Function fncAnswerMessage(Optional ByVal intAnswer As DialogResult = DialogResult.OK) As String
+        Dim frm As Form = Nothing
+        subWaitFor(Function()
+                       frm = fncUI(Function() Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType.Name = "MessageBoxForm" AndAlso f.Visible))
+                       Return frm IsNot Nothing
+                   End Function)
+        Return fncUI(Function()
+                         Dim strText As String = CStr(frm.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm))
+                         Dim aryButton() As Button = DirectCast(frm.GetType.GetField("buttons", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm), Button())
+                         aryButton.First(Function(b) b IsNot Nothing AndAlso b.DialogResult = intAnswer).PerformClick()
+                         Return strText
+                     End Function)
+    End Function
+
+End Module
