@@ -981,15 +981,16 @@ Public Class frmSK0310
         Dim myXmlSerial As New System.Xml.Serialization.XmlSerializer(GetType(XmlData))
 
         '読み込み
-        Dim mySR As New System.IO.StreamReader(strXmlFileName, System.Text.Encoding.Default)
+        Dim mySR As System.IO.StreamReader = Nothing
         Try
-            ' Any read or parse error ends the program.
+            ' Any read or parse error ends the program, a missing file included.
+            mySR = New System.IO.StreamReader(strXmlFileName, System.Text.Encoding.Default)
             mXml画面定義 = CType(myXmlSerial.Deserialize(mySR), XmlData)
             '閉じる
             mySR.Close()
         Catch ex As Exception
             '閉じる
-            mySR.Close()
+            If mySR IsNot Nothing Then mySR.Close()
             Dim strMsg As String = "運用設定情報の取得エラー" & vbCrLf & "プログラムを終了します"
             MessageBox.Show(strMsg, "確認", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             End

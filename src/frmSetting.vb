@@ -4,8 +4,9 @@
 ''' </summary>
 Public Class frmSetting
 
-    Private Sub frmSetting_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        '現在の設定を表示
+    Private Sub frmSetting_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
+        If Not Me.Visible Then Exit Sub
+        '開くたびに現在の設定を表示
         Me.txtPort.Text = frmSK0310.mXml画面定義.XmlPort
         Me.txtBaudRate.Text = frmSK0310.mXml画面定義.XmlBaudRate
         Me.txtPort.Focus()

@@ -21,6 +21,7 @@ Friend Module modTestUI
     Friend ReadOnly gstrPrinterOut As String = Path.Combine(gstrBinDir, "COM1.out")
 
     Private mctlUI As Control
+    Private mexcUI As Exception                         'UI スレッドで処理されなかった例外
     Private mprcPrinter As Process
 
     Private Sub subInit()
@@ -30,12 +31,14 @@ Friend Module modTestUI
         ' Application.StartupPath を試験フォルダにする（mono SK0310.exe で起動した時と同じ）
         mono_runtime_set_main_args(1, {Path.Combine(gstrBinDir, "SK0310.exe")})
 
+        subResetIni()
         mprcPrinter = Process.Start(New ProcessStartInfo("sh", String.Format("""{0}/stubs/printer.sh"" ""{1}"" 1", gstrRoot, gstrBinDir)) With {.UseShellExecute = False})
         AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() If Not mprcPrinter.HasExited Then mprcPrinter.Kill()
         subWaitFor(Function() File.Exists(Path.Combine(gstrBinDir, "COM1")))
 
         Dim evtReady As New ManualResetEvent(False)
         Dim thdUI As New Thread(Sub()
+                                    AddHandler Application.ThreadException, Sub(sender, e) mexcUI = e.Exception
                                     mctlUI = New Control
                                     mctlUI.CreateControl()
                                     evtReady.Set()
@@ -46,6 +49,13 @@ Friend Module modTestUI
         thdUI.Start()
         evtReady.WaitOne()
 
+    End Sub
+
+    ''' <summary>試験フォルダの設定（INI\）を src/INI の出荷時のものに戻します。</summary>
+    Friend Sub subResetIni()
+        For Each strFile As String In Directory.GetFiles(Path.Combine(gstrRoot, "src/INI"))
+            File.Copy(strFile, Path.Combine(gstrBinDir, "INI", Path.GetFileName(strFile)), True)
+        Next
     End Sub
 
     ''' <summary>UI スレッドで実行して結果を返します。</summary>
@@ -65,26 +75,73 @@ Friend Module modTestUI
         Return mctlUI.BeginInvoke(act)
     End Function
 
+    ''' <summary>キーパネルのキー intKey（1～24）を押した時と同じ処理を始めます。</summary>
+    Friend Function fncFkey(ByVal frm As frmSK0310, ByVal intKey As Integer) As IAsyncResult
+        Return fncUIBegin(Sub() frm.CntFP.cntFkey_Down_Chk(intKey))
+    End Function
+
     Friend Sub subUIEnd(ByVal ar As IAsyncResult)
+        subWaitFor(Function() ar.IsCompleted, 20000)
         mctlUI.EndInvoke(ar)
     End Sub
 
     Friend Sub subWaitFor(ByVal fnc As Func(Of Boolean), Optional ByVal intMs As Integer = 10000)
         Dim sw As Stopwatch = Stopwatch.StartNew
         Do Until fnc()
-            If sw.ElapsedMilliseconds > intMs Then Throw New TimeoutException("待ち時間を超えました")
+            If mexcUI IsNot Nothing Then Throw New Exception("画面の処理で例外", mexcUI)
+            If sw.ElapsedMilliseconds > intMs Then
+                Throw New TimeoutException("待ち時間を超えました。開いている画面: " &
+                    String.Join(", ", fncUI(Function() Application.OpenForms.Cast(Of Form).Where(Function(f) f.Visible).Select(Function(f) f.Text).ToArray)))
+            End If
             Thread.Sleep(50)
         Loop
     End Sub
 
-    ''' <summary>メイン画面（既定のインスタンス）。未表示なら表示し、起動処理（Timer1）の終了を待ちます。</summary>
-    Friend Function fncMain() As frmSK0310
+    ''' <summary>
+    ''' メイン画面（既定のインスタンス）。未表示なら表示し、blnWait なら起動処理（Timer1）の終了を待ちます。
+    ''' </summary>
+    Friend Function fncMain(Optional ByVal blnWait As Boolean = True) As frmSK0310
         Dim frm As frmSK0310 = fncUI(Function() SK0310.My.MyProject.Forms.frmSK0310)
         If Not fncUI(Function() frm.Visible) Then
-            subUI(Sub() frm.Show())
-            subWaitFor(Function() fncUI(Function() Not frm.Timer1.Enabled AndAlso frm.CntFP.mcntFPstrMsg = "検索条件：　発注／仕入を指定して下さい"))
+            fncUIBegin(Sub() frm.Show())
+            If blnWait Then subWaitFor(Function() fncUI(Function() Not frm.Timer1.Enabled AndAlso frm.CntFP.mcntFPstrMsg = "検索条件：　発注／仕入を指定して下さい"))
         End If
         Return frm
+    End Function
+
+    ''' <summary>メイン画面を閉じます（完了指定の無い F1 と同じ）。</summary>
+    Friend Sub subCloseMain()
+        Dim frm As frmSK0310 = fncUI(Function() SK0310.My.MyProject.Forms.frmSK0310)
+        If fncUI(Function() frm.Visible) Then subUI(Sub() frm.Close())
+    End Sub
+
+    ''' <summary>表示された T のダイアログを待って返します。</summary>
+    Friend Function fncWaitForm(Of T As Form)() As T
+        Dim frm As T = Nothing
+        subWaitFor(Function()
+                       frm = fncUI(Function() Application.OpenForms.OfType(Of T).FirstOrDefault(Function(f) f.Visible))
+                       Return frm IsNot Nothing
+                   End Function)
+        Return frm
+    End Function
+
+    ''' <summary>タグプリンターの代替に届いたデータ（offset 以降）を Shift_JIS で読みます。</summary>
+    Friend Function fncPrinted(ByVal lngOffset As Long) As String
+        Dim aryByte() As Byte = File.ReadAllBytes(gstrPrinterOut)
+        Return Text.Encoding.GetEncoding("Shift_JIS").GetString(aryByte, CInt(lngOffset), aryByte.Length - CInt(lngOffset))
+    End Function
+
+    Friend Function fncPrinterSize() As Long
+        Return If(File.Exists(gstrPrinterOut), New FileInfo(gstrPrinterOut).Length, 0)
+    End Function
+
+    ''' <summary>データベースの代替へ SELECT を投げます（プログラムと同じ接続）。</summary>
+    Friend Function fncQuery(ByVal strSQL As String, ByVal ParamArray aryParam() As Object) As DataTable
+        Return fncUI(Function()
+                         Dim dtb As New DataTable
+                         fncDB_Load(gobjCommDB.mcnnMate, strSQL, dtb, aryParam)
+                         Return dtb
+                     End Function)
     End Function
 
     ''' <summary>xdotool で実際のキーを送ります（例 "5", "Tab", "shift+F1"）。UI の処理を待ちます。</summary>
@@ -101,7 +158,7 @@ Friend Module modTestUI
         subUI(Sub() Application.DoEvents())
     End Sub
 
-    ''' <summary>開いているメッセージボックスを待ち、その文を返して、指定のボタンを押します。</summary>
+    ''' <summary>開いているメッセージボックスを待ち、その文を返して、指定の答えで閉じます。</summary>
     Friend Function fncAnswerMessage(Optional ByVal intAnswer As DialogResult = DialogResult.OK) As String
         Dim frm As Form = Nothing
         subWaitFor(Function()
@@ -110,8 +167,7 @@ Friend Module modTestUI
                    End Function)
         Return fncUI(Function()
                          Dim strText As String = CStr(frm.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm))
-                         Dim aryButton() As Button = DirectCast(frm.GetType.GetField("buttons", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm), Button())
-                         aryButton.First(Function(b) b IsNot Nothing AndAlso b.DialogResult = intAnswer).PerformClick()
+                         frm.DialogResult = intAnswer
                          Return strText
                      End Function)
     End Function
