@@ -7,4 +7,4 @@ ROOT=$(cd "$(dirname "$0")/.." && pwd)
 mkdir -p "$ROOT/stubs/bin"
 gcc -shared -fPIC -O2 -o "$ROOT/stubs/bin/modemshim.so" "$ROOT/stubs/modemshim.c" -ldl
 export MONO_IOMAP=all LD_PRELOAD="$ROOT/stubs/bin/modemshim.so"
-xvfb-run -a -s "-screen 0 1280x1024x24" sh -c 'openbox & dotnet test "$0"' "$ROOT/tests/SK0310.Tests"
+xvfb-run -a -s "-screen 0 1280x1024x24" sh -c 'openbox & sleep 1; dotnet test "$0"' "$ROOT/tests/SK0310.Tests"

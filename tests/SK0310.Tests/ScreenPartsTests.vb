@@ -11,19 +11,20 @@ Public Class ScreenPartsTests
         subKeys("F3")
         Assert.Equal("検索条件：　発注／仕入を指定して下さい", fncUI(Function() frm.CntFP.mcntFPstrMsg))
 
-        ' 使用可の 検索 ボタンのクリックと F11 キーは同じ処理
+        ' 使用可の 検索 ボタンのクリックと F11 キーは同じ処理（発注で検索した後、仕入で検索）
+        subUI(Sub() frm.txt種別.Text = "1")
         Dim ptButton As Point = fncUI(Function()
                                           Dim btn As Button = frm.CntFP.Controls.OfType(Of Button).First(Function(b) b.Text = "検索")
                                           Return btn.PointToScreen(New Point(btn.Width \ 2, btn.Height \ 2))
                                       End Function)
         Process.Start("xdotool", String.Format("mousemove {0} {1} click 1", ptButton.X, ptButton.Y)).WaitForExit()
-        subWaitFor(Function() fncUI(Function() frm.dgvTAG.RowCount) = 6)
+        subWaitFor(Function() fncUI(Function() frm.dgvTAG.RowCount > 0 AndAlso frm.dgvTAG.Rows(0).Cells("DENPNONM").Value.ToString = "発注"))
         subUI(Sub()
-                  frm.txt種別.Text = "1"
                   frm.txt種別.Focus()
+                  frm.txt種別.Text = "2"
               End Sub)
         subKeys("F11")
-        subWaitFor(Function() fncUI(Function() frm.dgvTAG.RowCount) = 3)
+        subWaitFor(Function() fncUI(Function() frm.dgvTAG.RowCount > 0 AndAlso frm.dgvTAG.Rows(0).Cells("DENPNONM").Value.ToString = "仕入"))
 
         ' Shift+F1 は 13（担当者）
         subUI(Sub() frm.txt種別.Focus())

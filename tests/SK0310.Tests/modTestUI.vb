@@ -165,11 +165,12 @@ Friend Module modTestUI
                        frm = fncUI(Function() Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType.Name = "MessageBoxForm" AndAlso f.Visible))
                        Return frm IsNot Nothing
                    End Function)
-        Return fncUI(Function()
-                         Dim strText As String = CStr(frm.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm))
-                         frm.DialogResult = intAnswer
-                         Return strText
-                     End Function)
+        Dim strText As String = fncUI(Function()
+                                          frm.DialogResult = intAnswer
+                                          Return CStr(frm.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm))
+                                      End Function)
+        subWaitFor(Function() fncUI(Function() Not frm.Visible))
+        Return strText
     End Function
 
 End Module
