@@ -11,7 +11,6 @@ Imports MySqlConnector
 Namespace System.Data.OracleClient
 
     Public NotInheritable Class OracleConnection
-        Implements IDisposable
 
         Friend ReadOnly mcnn As New MySqlConnection
 
@@ -37,10 +36,6 @@ Namespace System.Data.OracleClient
         Public Sub Close()
             mcnn.Close()
         End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            mcnn.Dispose()
-        End Sub
     End Class
 
     Public NotInheritable Class OracleParameterCollection
@@ -53,10 +48,6 @@ Namespace System.Data.OracleClient
         ''' <summary>名前の先頭の : は省略できます。</summary>
         Public Sub AddWithValue(parameterName As String, value As Object)
             mcmd.Parameters.AddWithValue("@" & parameterName.TrimStart(":"c), value)
-        End Sub
-
-        Public Sub Clear()
-            mcmd.Parameters.Clear()
         End Sub
     End Class
 
