@@ -17,7 +17,7 @@ Public MustInherit Class frm一覧選択
     Public mlngOutCD As Long                            '選択したコード
     Public mstrOutNM As String = ""                     '選択した名称
 
-    Protected ReadOnly mlvwList As New ListView
+    Private ReadOnly mlvwList As New ListView
     Private ReadOnly mbtnOK As New Button
     Private ReadOnly mbtnCancel As New Button
 
