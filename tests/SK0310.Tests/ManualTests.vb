@@ -1,13 +1,18 @@
 ''' <summary>手動発行（issue 6）：frmManual を F9 で開き、商品の参照と発行を動かします。</summary>
 Public Class ManualTests
 
-    ''' <summary>F9 で手動発行画面を開き、初期表示を待ちます。閉じると ar が終わります。</summary>
-    Private Function fncOpenManual(ByRef ar As IAsyncResult) As frmManual
-        ar = fncFkey(fncMain(), 9)
+    ''' <summary>F9 で手動発行画面を開き、初期表示を待って act を行い、戻る で閉じます。</summary>
+    Private Sub subWithManual(ByVal act As Action(Of frmManual))
+        Dim ar As IAsyncResult = fncFkey(fncMain(), 9)
         Dim frm As frmManual = fncWaitForm(Of frmManual)()
-        subWaitFor(Function() fncUI(Function() frm.txtTenpo.Text = "10" AndAlso frm.lblTenpoNM.Text = "婦人事業部"))
-        Return frm
-    End Function
+        Try
+            subWaitFor(Function() fncUI(Function() frm.txtTenpo.Text = "10" AndAlso frm.lblTenpoNM.Text = "婦人事業部"))
+            act(frm)
+        Finally
+            subUI(Sub() frm.btnExit.PerformClick())
+            subUIEnd(ar)
+        End Try
+    End Sub
 
     ''' <summary>JAN を入れて Enter を押します。</summary>
     Private Sub subJAN(ByVal frm As frmManual, ByVal strJAN As String)
@@ -18,39 +23,26 @@ Public Class ManualTests
         subKeys("Return")
     End Sub
 
-    Private Sub subClose(ByVal frm As frmManual, ByVal ar As IAsyncResult)
-        subUI(Sub() frm.btnExit.PerformClick())
-        subUIEnd(ar)
-    End Sub
-
     <Fact>
     Public Sub JanLookup_FillsEveryField()
-        Dim ar As IAsyncResult = Nothing
-        Dim frm As frmManual = fncOpenManual(ar)
-        Try
-            subJAN(frm, "4901234567900")
-            Assert.Equal({"トートバッグ", "ホワイト", "フリーサイ", "バッグ", "200", "委託", "夏", "2026/04/15", "企画", "B-2001", "3,300", "3,000"},
-                         fncUI(Function() New String() {frm.txtJAN_NM.Text, frm.txtCOLONM.Text, frm.txtSIZENM.Text, frm.txtBUMONNM.Text, frm.txtSIIRE.Text, frm.cboITAK.Text,
-                                                        frm.txtKISETU.Text, frm.txtDate.Text, frm.txtHINKUBN.Text, frm.txtHINBAN.Text, frm.txtUKINS.Text, frm.txtUKIN.Text}))
+        subWithManual(Sub(frm)
+                          subJAN(frm, "4901234567900")
+                          Assert.Equal({"トートバッグ", "ホワイト", "フリーサイ", "バッグ", "200", "委託", "夏", "2026/04/15", "企画", "B-2001", "3,300", "3,000"},
+                                       fncUI(Function() New String() {frm.txtJAN_NM.Text, frm.txtCOLONM.Text, frm.txtSIZENM.Text, frm.txtBUMONNM.Text, frm.txtSIIRE.Text, frm.cboITAK.Text,
+                                                                      frm.txtKISETU.Text, frm.txtDate.Text, frm.txtHINKUBN.Text, frm.txtHINBAN.Text, frm.txtUKINS.Text, frm.txtUKIN.Text}))
 
-            ' ZONE 0 の部門は部門名、買取
-            subJAN(frm, "4901234567894")
-            Assert.Equal({"婦人服", "買取"}, fncUI(Function() New String() {frm.txtBUMONNM.Text, frm.cboITAK.Text}))
-        Finally
-            subClose(frm, ar)
-        End Try
+                          ' ZONE 0 の部門は部門名、買取
+                          subJAN(frm, "4901234567894")
+                          Assert.Equal({"婦人服", "買取"}, fncUI(Function() New String() {frm.txtBUMONNM.Text, frm.cboITAK.Text}))
+                      End Sub)
     End Sub
 
     <Fact>
     Public Sub UnknownJan_ShowsMessage()
-        Dim ar As IAsyncResult = Nothing
-        Dim frm As frmManual = fncOpenManual(ar)
-        Try
-            subJAN(frm, "123")
-            Assert.Equal("この商品はありません。", fncAnswerMessage())
-        Finally
-            subClose(frm, ar)
-        End Try
+        subWithManual(Sub(frm)
+                          subJAN(frm, "123")
+                          Assert.Equal("この商品はありません。", fncAnswerMessage())
+                      End Sub)
     End Sub
 
     <Fact>
@@ -61,17 +53,15 @@ Public Class ManualTests
 
     <Fact>
     Public Sub ManualIssue_SendsLookedUpAndTypedValues()
-        Dim ar As IAsyncResult = Nothing
-        Dim frm As frmManual = fncOpenManual(ar)
-        Try
-            subJAN(frm, "4901234567894")
-            Dim lngStart As Long = fncPrinterSize()
-            subUI(Sub()
-                      frm.txt枚数.Text = "4"
-                      frm.txt枚数.Focus()
-                  End Sub)
+        subWithManual(Sub(frm)
+                          subJAN(frm, "4901234567894")
+                          Dim lngStart As Long = fncPrinterSize()
+                          subUI(Sub()
+                                    frm.txt枚数.Text = "4"
+                                    frm.txt枚数.Focus()
+                      End Sub)
             subKeys("F12")
-            subWaitFor(Function() fncPrinted(lngStart).EndsWith("}}") OrElse fncPrinted(lngStart).Split("}"c).Length > 2)
+            subWaitFor(Function() fncPrinted(lngStart).Split("}"c).Length > 2)
             Dim strOut As String = fncPrinted(lngStart)
             Assert.Equal(1, strOut.Split({"{B00,"}, StringSplitOptions.None).Length - 1)
             Assert.Contains("{B00,0004,0,1,1,0,C;JAMSWEET|J01""ワンピース |J02""Ｍ |J03""ブラック |J04""　　　　　婦人服 |J05""１００ |J06""カイ |J07""春 |J08""２０２６０３０１ |", strOut)
@@ -93,9 +83,7 @@ Public Class ManualTests
             Assert.Contains("{B00,0001,0,1,1,0,C;JAMSWEET|J01""テスト品 |", strOut)
             Assert.Contains("|J06""イ |", strOut)
             Assert.Contains("|B11;0000000000123|T12;  \1,100|", strOut)
-        Finally
-            subClose(frm, ar)
-        End Try
+                      End Sub)
     End Sub
 
 End Class
