@@ -60,7 +60,7 @@ Public Class StaffTests
         fncWaitForm(Of frmMASTER_GET.mfrmMASTER_GET)()
         Assert.Equal("担当者未登録", fncUI(Function() frm.CntHP.mcntHP_NAME(9)))
         subPickStaff(1)
-        subWaitFor(Function() fncUI(Function() Not frm.Timer1.Enabled AndAlso frm.CntFP.mcntFPstrMsg = "検索条件：　発注／仕入を指定して下さい"))
+        subWaitStarted(frm)
         Assert.Equal("00001 山田　太郎", fncStaff(frm))
     End Sub
 

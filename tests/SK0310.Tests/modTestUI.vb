@@ -18,7 +18,7 @@ Friend Module modTestUI
 
     Friend ReadOnly gstrBinDir As String = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c)
     Friend ReadOnly gstrRoot As String = Path.GetFullPath(Path.Combine(gstrBinDir, "../../../../.."))
-    Friend ReadOnly gstrPrinterOut As String = Path.Combine(gstrBinDir, "COM1.out")
+    Private ReadOnly mstrPrinterOut As String = Path.Combine(gstrBinDir, "COM1.out")
 
     Private mctlUI As Control
     Private mexcUI As Exception                         'UI スレッドで処理されなかった例外
@@ -70,7 +70,7 @@ Friend Module modTestUI
     End Sub
 
     ''' <summary>UI スレッドで開始だけします（ダイアログを開く処理など）。終了は EndInvoke で待ちます。</summary>
-    Friend Function fncUIBegin(ByVal act As Action) As IAsyncResult
+    Private Function fncUIBegin(ByVal act As Action) As IAsyncResult
         subInit()
         Return mctlUI.BeginInvoke(act)
     End Function
@@ -104,10 +104,15 @@ Friend Module modTestUI
         Dim frm As frmSK0310 = fncUI(Function() SK0310.My.MyProject.Forms.frmSK0310)
         If Not fncUI(Function() frm.Visible) Then
             fncUIBegin(Sub() frm.Show())
-            If blnWait Then subWaitFor(Function() fncUI(Function() Not frm.Timer1.Enabled AndAlso frm.CntFP.mcntFPstrMsg = "検索条件：　発注／仕入を指定して下さい"))
+            If blnWait Then subWaitStarted(frm)
         End If
         Return frm
     End Function
+
+    ''' <summary>起動処理（Timer1）が終わり、最初の案内が出るまで待ちます。</summary>
+    Friend Sub subWaitStarted(ByVal frm As frmSK0310)
+        subWaitFor(Function() fncUI(Function() Not frm.Timer1.Enabled AndAlso frm.CntFP.mcntFPstrMsg = "検索条件：　発注／仕入を指定して下さい"))
+    End Sub
 
     ''' <summary>メイン画面を閉じます（完了指定の無い F1 と同じ）。</summary>
     Friend Sub subCloseMain()
@@ -127,12 +132,12 @@ Friend Module modTestUI
 
     ''' <summary>タグプリンターの代替に届いたデータ（offset 以降）を Shift_JIS で読みます。</summary>
     Friend Function fncPrinted(ByVal lngOffset As Long) As String
-        Dim aryByte() As Byte = File.ReadAllBytes(gstrPrinterOut)
+        Dim aryByte() As Byte = File.ReadAllBytes(mstrPrinterOut)
         Return Text.Encoding.GetEncoding("Shift_JIS").GetString(aryByte, CInt(lngOffset), aryByte.Length - CInt(lngOffset))
     End Function
 
     Friend Function fncPrinterSize() As Long
-        Return If(File.Exists(gstrPrinterOut), New FileInfo(gstrPrinterOut).Length, 0)
+        Return If(File.Exists(mstrPrinterOut), New FileInfo(mstrPrinterOut).Length, 0)
     End Function
 
     ''' <summary>データベースの代替へ SELECT を投げます（プログラムと同じ接続）。</summary>
