@@ -164,6 +164,13 @@ Public Class frmManual
         ' them.
         Dim strField(12) As String
 
+        '枚数チェック
+        If Not IsNumeric(Me.txt枚数.Text) Then
+            MessageBox.Show(Me.txt枚数.NnsMsg, "確認", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Me.txt枚数.Focus()
+            Return False
+        End If
+
         '紐付ポートオープン
         strMessage = fncPortOpen(mstrPortNum, mintBaudRate)
         ' An empty message means the port opened. Any other message stops the issue before fields
@@ -173,14 +180,16 @@ Public Class frmManual
             Return False
         End If
 
-        '入力項目取得
-        Call subSetFieldDat(strField)
+        Try
+            '入力項目取得
+            Call subSetFieldDat(strField)
 
-        'タグ発行
-        Call fncSendTag(strField, CInt(Me.txt枚数.Text))
-
-        '紐付ポートクローズ
-        Call fncPortClose()
+            'タグ発行
+            Call fncSendTag(strField, CInt(Me.txt枚数.Text))
+        Finally
+            '紐付ポートクローズ
+            Call fncPortClose()
+        End Try
     End Function
 
     ''' <summary>
@@ -256,8 +265,8 @@ Public Class frmManual
     Private Sub subFindDispByJAN()
         Dim strHead As String
 
-        ' Empty input becomes "0" so that CLng below does not throw.
-        If Me.txtJAN.Text = "" Then Me.txtJAN.Text = "0"
+        ' Empty or non-numeric input becomes "0" so that CLng below does not throw.
+        If Not IsNumeric(Me.txtJAN.Text) Then Me.txtJAN.Text = "0"
         Call gobjSYOHN.sub商品_Clear_All()
 
         With gobjSYOHN

@@ -156,8 +156,10 @@ Module modSK00310MF_Get
         strSQL = strSQL & "   AND BUKACD  = 1"
         strSQL = strSQL & " ORDER BY 1 "
 
-        ' The result is not checked. On failure the combo box is bound to an empty table.
-        fncGet_DataTable(strSQL, gdtb事業部)
+        ' On failure the user is told, and the combo box is bound to an empty table.
+        If Not fncGet_DataTable(strSQL, gdtb事業部) Then
+            MessageBox.Show("事業部を取得できませんでした。", "確認", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        End If
 
         If ctrl IsNot Nothing Then
             With ctrl

@@ -9,7 +9,8 @@ Public Class ManualTests
             subWaitFor(Function() fncUI(Function() frm.txtTenpo.Text = "10" AndAlso frm.lblTenpoNM.Text = "婦人事業部"))
             act(frm)
         Finally
-            subUI(Sub() frm.btnExit.PerformClick())
+            ' 画面の例外の後、閉じる時の入力チェックのメッセージで試験が止まらないよう、待ち時間付きで閉じる
+            subUIEnd(fncUIBegin(Sub() frm.btnExit.PerformClick()))
             subUIEnd(ar)
         End Try
     End Sub
@@ -42,6 +43,11 @@ Public Class ManualTests
         subWithManual(Sub(frm)
                           subJAN(frm, "123")
                           Assert.Equal("この商品はありません。", fncAnswerMessage())
+
+                          ' 数字でない商品コード（貼り付け）は 0 として引く
+                          subJAN(frm, "abc")
+                          Assert.Equal("この商品はありません。", fncAnswerMessage())
+                          Assert.Equal("0", fncUI(Function() frm.txtJAN.Text))
                       End Sub)
     End Sub
 
@@ -56,6 +62,16 @@ Public Class ManualTests
         subWithManual(Sub(frm)
                           subJAN(frm, "4901234567894")
                           Dim lngStart As Long = fncPrinterSize()
+
+                          ' 枚数が空の時は発行しない
+                          subUI(Sub()
+                                    frm.txt枚数.Text = ""
+                                    frm.txt枚数.Focus()
+                                End Sub)
+                          subKeys("F12")
+                          Assert.Equal("入力の値が正しくありません", fncAnswerMessage())
+                          Assert.Equal(lngStart, fncPrinterSize())
+
                           subUI(Sub()
                                     frm.txt枚数.Text = "4"
                                     frm.txt枚数.Focus()

@@ -70,7 +70,7 @@ Friend Module modTestUI
     End Sub
 
     ''' <summary>UI スレッドで開始だけします（ダイアログを開く処理など）。終了は EndInvoke で待ちます。</summary>
-    Private Function fncUIBegin(ByVal act As Action) As IAsyncResult
+    Friend Function fncUIBegin(ByVal act As Action) As IAsyncResult
         subInit()
         Return mctlUI.BeginInvoke(act)
     End Function
