@@ -1,4 +1,4 @@
-''' <summary>手動発行（issue 6）：frmManual を F9 で開き、商品の参照と発行を動かします。</summary>
+''' <summary>手動発行：frmManual を F9 で開き、商品の参照と発行を動かします。</summary>
 Public Class ManualTests
 
     ''' <summary>F9 で手動発行画面を開き、初期表示を待って act を行い、戻る で閉じます。</summary>
@@ -75,30 +75,30 @@ Public Class ManualTests
                           subUI(Sub()
                                     frm.txt枚数.Text = "4"
                                     frm.txt枚数.Focus()
-                      End Sub)
-            subKeys("F12")
-            subWaitFor(Function() fncPrinted(lngStart).Split("}"c).Length > 2)
-            Dim strOut As String = fncPrinted(lngStart)
-            Assert.Equal(1, strOut.Split({"{B00,"}, StringSplitOptions.None).Length - 1)
-            Assert.Contains("{B00,0004,0,1,1,0,C;JAMSWEET|J01""ワンピース |J02""Ｍ |J03""ブラック |J04""　　　　　婦人服 |J05""１００ |J06""カイ |J07""春 |J08""２０２６０３０１ |", strOut)
+                                End Sub)
+                          subKeys("F12")
+                          subWaitFor(Function() fncPrinted(lngStart).Split("}"c).Length > 2)
+                          Dim strOut As String = fncPrinted(lngStart)
+                          Assert.Equal(1, strOut.Split({"{B00,"}, StringSplitOptions.None).Length - 1)
+                          Assert.Contains("{B00,0004,0,1,1,0,C;JAMSWEET|J01""ワンピース |J02""Ｍ |J03""ブラック |J04""　　　　　婦人服 |J05""１００ |J06""カイ |J07""春 |J08""２０２６０３０１ |", strOut)
 
-            ' テストモードでは入力した値をそのまま送る
-            lngStart = fncPrinterSize()
-            subUI(Sub()
-                      frm.rbnTest.Checked = True
-                      frm.txtJAN.Text = "123"
-                      frm.txtJAN_NM.Text = "テスト品"
-                      frm.cboITAK.SelectedIndex = 1
-                      frm.txtUKINS.Text = "1,100"
-                      frm.txtUKIN.Text = "1,000"
-                      frm.txt枚数.Text = "1"
-                  End Sub)
-            subUI(Sub() frm.btn発行.PerformClick())
-            subWaitFor(Function() fncPrinted(lngStart).Split("}"c).Length > 2)
-            strOut = fncPrinted(lngStart)
-            Assert.Contains("{B00,0001,0,1,1,0,C;JAMSWEET|J01""テスト品 |", strOut)
-            Assert.Contains("|J06""イ |", strOut)
-            Assert.Contains("|B11;0000000000123|T12;  \1,100|", strOut)
+                          ' テストモードでは入力した値をそのまま送る
+                          lngStart = fncPrinterSize()
+                          subUI(Sub()
+                                    frm.rbnTest.Checked = True
+                                    frm.txtJAN.Text = "123"
+                                    frm.txtJAN_NM.Text = "テスト品"
+                                    frm.cboITAK.SelectedIndex = 1
+                                    frm.txtUKINS.Text = "1,100"
+                                    frm.txtUKIN.Text = "1,000"
+                                    frm.txt枚数.Text = "1"
+                                End Sub)
+                          subUI(Sub() frm.btn発行.PerformClick())
+                          subWaitFor(Function() fncPrinted(lngStart).Split("}"c).Length > 2)
+                          strOut = fncPrinted(lngStart)
+                          Assert.Contains("{B00,0001,0,1,1,0,C;JAMSWEET|J01""テスト品 |", strOut)
+                          Assert.Contains("|J06""イ |", strOut)
+                          Assert.Contains("|B11;0000000000123|T12;  \1,100|", strOut)
                       End Sub)
     End Sub
 

@@ -1,4 +1,4 @@
-''' <summary>入力ボックス・ファンクションキーパネル（issue 3）。キーは実際の X のキーで送ります。</summary>
+''' <summary>入力ボックス・ファンクションキーパネル。キーは実際の X のキーで送ります。</summary>
 Public Class ScreenPartsTests
 
     <Fact>

@@ -1,6 +1,6 @@
 Imports System.IO
 
-''' <summary>設定画面（issue 7）：Shift+F5 の処理から通信ポートを変えます。</summary>
+''' <summary>設定画面：Shift+F5 の処理から通信ポートを変えます。</summary>
 Public Class SettingTests
 
     Private Function fncOpenSetting(ByVal frm As frmSK0310, ByRef ar As IAsyncResult) As frmSetting

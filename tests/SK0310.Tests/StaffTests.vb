@@ -1,6 +1,6 @@
 Imports System.IO
 
-''' <summary>担当者（issue 5）：担当者一覧・パスワード入力を frmSK0310 の処理から動かします。</summary>
+''' <summary>担当者：担当者一覧・パスワード入力を frmSK0310 の処理から動かします。</summary>
 Public Class StaffTests
 
     ''' <summary>担当者一覧が開くのを待ち、コード lngCD の行を選んで Enter で決めます。</summary>

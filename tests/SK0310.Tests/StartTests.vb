@@ -1,4 +1,4 @@
-''' <summary>起動：設定の読込、データベース接続、ヘッダー表示（issue 2）</summary>
+''' <summary>起動：設定の読込、データベース接続、ヘッダー表示</summary>
 Public Class StartTests
 
     <Fact>

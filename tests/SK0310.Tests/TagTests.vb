@@ -1,4 +1,4 @@
-''' <summary>検索・発行・完了（issue 4）。データベースとタグプリンターの代替に対して動かします。</summary>
+''' <summary>検索・発行・完了。データベースとタグプリンターの代替に対して動かします。</summary>
 Public Class TagTests
 
     ''' <summary>検索条件の欄に入って条件をセットします。</summary>
