@@ -89,10 +89,6 @@ Module modSK0310
     Public Const C_SIZE_INIT As Integer = 20
     Public Const C_本部店舗 As Integer = 99999
 
-    ''' <summary>
-    ''' fncSendTag also uses F検索 and F実行 as field indexes 11 and 12, and F担当 as pad width 13, so
-    ''' changing them changes tag output.
-    ''' </summary>
     Public Const F終了 As Integer = 1
     Public Const F中止 As Integer = 3
     Public Const Fフリー As Integer = 5
@@ -382,7 +378,7 @@ Module modSK0310
 
     ''' <summary>
     ''' Returns 0 when sent, -1 when the user cancels the DSR wait, and 1 when the write fails.
-    ''' strFieldDat needs at least 13 elements, because F検索 and F実行 index 11 and 12.
+    ''' strFieldDat needs at least 13 elements, because T12 and T16 send elements 11 and 12.
     ''' </summary>
     Public Function fncSendTag(ByVal strFieldDat() As String, ByVal int枚数 As Integer) As Integer
 
@@ -460,18 +456,18 @@ Module modSK0310
         SendBuf = SendBuf & "J09" & strQuot & StrConv(strFieldDat(8), vbWide) & " |"
         SendBuf = SendBuf & "J10" & strQuot & StrConv(strFieldDat(9), vbWide) & " |"
 
-        ' F担当 is 13, so the value is left-padded to 13 characters and every space becomes a zero,
-        ' for example "4901234567" becomes "0004901234567".
-        SendDat = strFieldDat(10).PadLeft(F担当)     'ADD Ver1.09
+        ' The value is left-padded to 13 characters and every space becomes a zero, for example
+        ' "4901234567" becomes "0004901234567".
+        SendDat = strFieldDat(10).PadLeft(13)     'ADD Ver1.09
         SendDat = SendDat.Replace(" "c, "0"c)       'ADD Ver1.09
         SendBuf = SendBuf & "B11;" & SendDat & "|"      'ADD Ver1.09
         ' T12 and T16 send strFieldDat(11) and strFieldDat(12) padded to 8 characters, without
         ' widening.
-        SendBuf = SendBuf & "T12;" & strFieldDat(F検索).PadLeft(8) & "|"
+        SendBuf = SendBuf & "T12;" & strFieldDat(11).PadLeft(8) & "|"
         SendBuf = SendBuf & "J13" & strQuot & "（ " & "|"
         SendBuf = SendBuf & "J14" & strQuot & "本体 " & "|"
         SendBuf = SendBuf & "J15" & strQuot & "価格 " & "|"
-        SendBuf = SendBuf & "T16;" & strFieldDat(F実行).PadLeft(8) & "|"
+        SendBuf = SendBuf & "T16;" & strFieldDat(12).PadLeft(8) & "|"
         SendBuf = SendBuf & "J17" & strQuot & "） " & "|"
 
         SendBuf = SendBuf & "}"
