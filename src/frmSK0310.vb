@@ -20,7 +20,7 @@ Public Class frmSK0310
     '   メンバー変数
     '
     '------------------------------------------------------------------------------------------------------------
-    Dim mblnFkeyUse(24) As Boolean
+    Dim mblnFkeyUse(C_MAX_Fkey) As Boolean
     Dim mblnChk_Cancel As Boolean
     Dim mblnERR_On As Boolean
     Dim mblnFlgUpKey As Boolean
@@ -174,7 +174,7 @@ Public Class frmSK0310
         Dim intpram As Integer
 
         'ファンクション表示
-        For intpram = 1 To 24
+        For intpram = 1 To C_MAX_Fkey
             CntFP.mcntFPintF_FUNC(intpram) = mblnFkeyUse(intpram)
         Next intpram
 
@@ -192,18 +192,18 @@ Public Class frmSK0310
     '------------------------------------------------------------------------------------------------------------
     Private Sub sub画面初期化(ByVal blnKeyInit As Boolean)
 
-        mblnFkeyUse(1) = True
-        mblnFkeyUse(3) = False
+        mblnFkeyUse(F終了) = True
+        mblnFkeyUse(F中止) = False
         ' F6, F7 and F12 stay off until a search succeeds. F5 is always off.
-        mblnFkeyUse(6) = False
-        mblnFkeyUse(7) = False
-        mblnFkeyUse(8) = False
-        mblnFkeyUse(9) = True
-        mblnFkeyUse(11) = True
-        mblnFkeyUse(12) = False
-        mblnFkeyUse(13) = True
-        mblnFkeyUse(17) = True
-        mblnFkeyUse(5) = False   '設定機能は使用不可とする
+        mblnFkeyUse(F全選択) = False
+        mblnFkeyUse(F全解除) = False
+        mblnFkeyUse(F削除) = False
+        mblnFkeyUse(F印刷) = True
+        mblnFkeyUse(F検索) = True
+        mblnFkeyUse(F実行) = False
+        mblnFkeyUse(F担当) = True
+        mblnFkeyUse(F設定) = True
+        mblnFkeyUse(Fフリー) = False   '設定機能は使用不可とする
         'ファンクション表示
         subFkey_Function()
 
@@ -285,7 +285,7 @@ Public Class frmSK0310
             ' Pressing F1, F3 or slot 13 turns off the NnsTextBox exit check and sets
             ' mblnChk_Cancel. This lets the user leave a field holding a bad value, and makes
             ' subTANTO_Get skip its lookup. Releasing the key turns both back.
-            If intI = 1 Or intI = 3 Or intI = 13 Then
+            If intI = F終了 Or intI = F中止 Or intI = F担当 Then
                 'バリデート抑止
                 NnsTextBox.NnsTextBox.NnsExitCheckSh = False
                 mblnChk_Cancel = True
@@ -307,7 +307,7 @@ Public Class frmSK0310
 
         Select Case e
 
-            Case 1                  '終　了　
+            Case F終了              '終　了　
                 ' Completion runs only when at least one row is checked in 完了. The form closes
                 ' whether the user answers No or the update fails.
                 If (fncCheckComplete()) Then
@@ -328,28 +328,28 @@ Public Class frmSK0310
                 Me.Close()
 
 
-            Case 3                  '中　止
+            Case F中止              '中　止
 
 
                 gblnFlgCancel = True
                 CntFP.mcntFPstrMsg = ""
                 CntFP.cntsubFP_Disp(5)
 
-            Case 5                  '　　　　
+            Case Fフリー            '　　　　
 
-            Case 6                  '全選択
+            Case F全選択            '全選択
                 subCheckedALL()
                 CntFP.mcntFPstrMsg = ""
                 CntFP.cntsubFP_Disp(5)
 
-            Case 7                  '全 解除　
+            Case F全解除            '全 解除　
                 subUnCheckedALL()
                 CntFP.mcntFPstrMsg = ""
                 CntFP.cntsubFP_Disp(5)
 
-            Case 8                  '　　　　
+            Case F削除              '　　　　
 
-            Case 9                  '　手　動
+            Case F印刷              '　手　動
                 With frmManual
                     .mstrPortNum = Trim(lblPortNum.Text)
                     .mintBaudRate = CInt(Val(Trim(lblBaudRate.Text)))
@@ -357,11 +357,11 @@ Public Class frmSK0310
                 frmManual.ShowDialog()
                 dgvTAG.Focus()      '※manualで抑止しているフォーカスを再セット
 
-            Case 11                 '　検　索
+            Case F検索              '　検　索
                 If fncFindDispTag() Then
-                    mblnFkeyUse(6) = True
-                    mblnFkeyUse(7) = True
-                    mblnFkeyUse(12) = True
+                    mblnFkeyUse(F全選択) = True
+                    mblnFkeyUse(F全解除) = True
+                    mblnFkeyUse(F実行) = True
                     subFkey_Function()
                     lblMessage.Visible = True
                     With dgvTAG
@@ -383,15 +383,15 @@ Public Class frmSK0310
                     CntFP.cntsubFP_Disp(5)
                 End If
 
-            Case 12                 '　発　行
+            Case F実行              '　発　行
 
                 fnc実行処理()
 
-            Case 13                 '　担当者
+            Case F担当              '　担当者
                 mblnChk_Cancel = False
                 Call fnc検索ByMasterGet(-14)
                 CntFP.cntsubFP_Disp(1)
-            Case 17
+            Case F設定
                 frmSetting.ShowDialog()
                 CntFP.cntsubFP_Disp(1)
         End Select
@@ -532,10 +532,10 @@ Public Class frmSK0310
             Return False
         End If
         'ここでボタン制御(ロック)
-        mblnFkeyUse(3) = True
+        mblnFkeyUse(F中止) = True
         ' F3 (cancel) is enabled and F12 is disabled for the length of the send. Both are restored
         ' after fncPortClose.
-        mblnFkeyUse(12) = False
+        mblnFkeyUse(F実行) = False
         subFkey_Function()
         Me.Cursor = Cursors.WaitCursor
         CntFP.mcntFPstrMsg = " タグ発行中・・・"
@@ -606,8 +606,8 @@ Public Class frmSK0310
         Rtn = fncPortClose()
 
         Me.Cursor = Cursors.Default
-        mblnFkeyUse(3) = False
-        mblnFkeyUse(12) = True
+        mblnFkeyUse(F中止) = False
+        mblnFkeyUse(F実行) = True
         subFkey_Function()
 
         ' True is returned whenever the port opened, even when the loop stopped early on
@@ -887,71 +887,71 @@ Public Class frmSK0310
 
             .mcntFP_Init()
             .mcntFPintF_FUNC(0) = True
-            .mcntFPintF_FUNC(1) = True
-            .mcntFPstrL_NAME(1) = "F1"
-            .mcntFPstrB_NAME(1) = "終了"
-            .mcntFPcolBColor(1) = Color.LightCoral
-            .mcntFPcolFColor(1) = Color.Black
+            .mcntFPintF_FUNC(F終了) = True
+            .mcntFPstrL_NAME(F終了) = "F1"
+            .mcntFPstrB_NAME(F終了) = "終了"
+            .mcntFPcolBColor(F終了) = Color.LightCoral
+            .mcntFPcolFColor(F終了) = Color.Black
 
-            .mcntFPintF_FUNC(3) = False
-            .mcntFPstrL_NAME(3) = "F3"
-            .mcntFPstrB_NAME(3) = "中止"
-            .mcntFPcolBColor(3) = Color.LightPink
-            .mcntFPcolFColor(3) = Color.Red
+            .mcntFPintF_FUNC(F中止) = False
+            .mcntFPstrL_NAME(F中止) = "F3"
+            .mcntFPstrB_NAME(F中止) = "中止"
+            .mcntFPcolBColor(F中止) = Color.LightPink
+            .mcntFPcolFColor(F中止) = Color.Red
 
-            .mcntFPintF_FUNC(5) = False
-            .mcntFPstrL_NAME(5) = "F5"
-            .mcntFPcolBColor(5) = gcolBフリー
-            .mcntFPcolFColor(5) = gcolFフリー
-            .mcntFPintF_FUNC(6) = False
-            .mcntFPstrL_NAME(6) = "F6"
-            .mcntFPstrB_NAME(6) = "全選択"
-            .mcntFPcolBColor(6) = gcolB新規
-            .mcntFPcolFColor(6) = gcolF全選択
-            .mcntFPintF_FUNC(7) = False
-            .mcntFPstrL_NAME(7) = "F7"
-            .mcntFPstrB_NAME(7) = "全解除"
-            .mcntFPcolBColor(7) = gcolB変更
-            .mcntFPcolFColor(7) = gcolF全解除
-            .mcntFPintF_FUNC(8) = False
-            .mcntFPstrL_NAME(8) = "F8"
-            .mcntFPstrB_NAME(8) = "削除"
-            .mcntFPcolBColor(8) = gcolB削除
-            .mcntFPcolFColor(8) = gcolF削除
-            .mcntFPintF_FUNC(9) = False
-            .mcntFPstrL_NAME(9) = "F9"
-            .mcntFPstrB_NAME(9) = "手動"
-            .mcntFPcolBColor(9) = gcolB印字
-            .mcntFPcolFColor(9) = gcolF印字
-            .mcntFPintF_FUNC(11) = False
-            .mcntFPstrL_NAME(11) = "F11"
-            .mcntFPstrB_NAME(11) = "検索"
-            .mcntFPcolBColor(11) = Color.LightGray
-            .mcntFPcolFColor(11) = Color.Black
-            .mcntFPintF_FUNC(12) = False
-            .mcntFPstrL_NAME(12) = "F12"
-            .mcntFPstrB_NAME(12) = "発行"
-            .mcntFPcolBColor(12) = Color.WhiteSmoke
-            .mcntFPcolFColor(12) = Color.DarkGreen
+            .mcntFPintF_FUNC(Fフリー) = False
+            .mcntFPstrL_NAME(Fフリー) = "F5"
+            .mcntFPcolBColor(Fフリー) = gcolBフリー
+            .mcntFPcolFColor(Fフリー) = gcolFフリー
+            .mcntFPintF_FUNC(F全選択) = False
+            .mcntFPstrL_NAME(F全選択) = "F6"
+            .mcntFPstrB_NAME(F全選択) = "全選択"
+            .mcntFPcolBColor(F全選択) = gcolB新規
+            .mcntFPcolFColor(F全選択) = gcolF全選択
+            .mcntFPintF_FUNC(F全解除) = False
+            .mcntFPstrL_NAME(F全解除) = "F7"
+            .mcntFPstrB_NAME(F全解除) = "全解除"
+            .mcntFPcolBColor(F全解除) = gcolB変更
+            .mcntFPcolFColor(F全解除) = gcolF全解除
+            .mcntFPintF_FUNC(F削除) = False
+            .mcntFPstrL_NAME(F削除) = "F8"
+            .mcntFPstrB_NAME(F削除) = "削除"
+            .mcntFPcolBColor(F削除) = gcolB削除
+            .mcntFPcolFColor(F削除) = gcolF削除
+            .mcntFPintF_FUNC(F印刷) = False
+            .mcntFPstrL_NAME(F印刷) = "F9"
+            .mcntFPstrB_NAME(F印刷) = "手動"
+            .mcntFPcolBColor(F印刷) = gcolB印字
+            .mcntFPcolFColor(F印刷) = gcolF印字
+            .mcntFPintF_FUNC(F検索) = False
+            .mcntFPstrL_NAME(F検索) = "F11"
+            .mcntFPstrB_NAME(F検索) = "検索"
+            .mcntFPcolBColor(F検索) = Color.LightGray
+            .mcntFPcolFColor(F検索) = Color.Black
+            .mcntFPintF_FUNC(F実行) = False
+            .mcntFPstrL_NAME(F実行) = "F12"
+            .mcntFPstrB_NAME(F実行) = "発行"
+            .mcntFPcolBColor(F実行) = Color.WhiteSmoke
+            .mcntFPcolFColor(F実行) = Color.DarkGreen
 
-            .mcntFPintF_FUNC(13) = True
+            .mcntFPintF_FUNC(F担当) = True
             ' Slots above 12 are labelled with their key minus 12, e.g. 13 shows "F1 " and 17
             ' shows "F5 ".
-            .mcntFPstrL_NAME(13) = "F1 "
-            .mcntFPstrB_NAME(13) = "担当者"
-            .mcntFPcolBColor(13) = Color.LightGray
-            .mcntFPcolFColor(13) = Color.Black
+            .mcntFPstrL_NAME(F担当) = "F1 "
+            .mcntFPstrB_NAME(F担当) = "担当者"
+            .mcntFPcolBColor(F担当) = Color.LightGray
+            .mcntFPcolFColor(F担当) = Color.Black
 
-            .mcntFPintF_FUNC(17) = True
-            .mcntFPstrL_NAME(17) = "F5 "
-            .mcntFPstrB_NAME(17) = "設定"
-            .mcntFPcolBColor(17) = Color.LightGray
-            .mcntFPcolFColor(17) = Color.Black
+            .mcntFPintF_FUNC(F設定) = True
+            .mcntFPstrL_NAME(F設定) = "F5 "
+            .mcntFPstrB_NAME(F設定) = "設定"
+            .mcntFPcolBColor(F設定) = Color.LightGray
+            .mcntFPcolFColor(F設定) = Color.Black
 
         End With
 
         'Fキーの使用可能状況をPG上に保存
-        For intpram = 1 To 24
+        For intpram = 1 To C_MAX_Fkey
             ' mblnFkeyUse is the copy that subFkey_Function pushes back to the panel. Key state
             ' changes must go through it, or the next redraw undoes them.
             blnFkeyUse(intpram) = CntFP.mcntFPintF_FUNC(intpram)
@@ -1025,7 +1025,7 @@ Public Class frmSK0310
     'brand_To　Focus
     Private Sub txtSiire_To_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtSiire_To.KeyDown
         If e.KeyCode = Keys.Enter Then
-            CntFP.cntsubFP_Focus(11)
+            CntFP.cntsubFP_Focus(F検索)
             CntFP.mcntFPstrMsg = "F11 検索 で未発行データを抽出して下さい"
             CntFP.cntsubFP_Disp(5)
         End If

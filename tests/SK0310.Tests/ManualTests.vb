@@ -3,7 +3,7 @@ Public Class ManualTests
 
     ''' <summary>F9 で手動発行画面を開き、初期表示を待って act を行い、戻る で閉じます。</summary>
     Private Sub subWithManual(ByVal act As Action(Of frmManual))
-        Dim ar As IAsyncResult = fncFkey(fncMain(), 9)
+        Dim ar As IAsyncResult = fncFkey(fncMain(), F印刷)
         Dim frm As frmManual = fncWaitForm(Of frmManual)()
         Try
             subWaitFor(Function() fncUI(Function() frm.txtTenpo.Text = "10" AndAlso frm.lblTenpoNM.Text = "婦人事業部"))

@@ -4,7 +4,7 @@ Imports System.IO
 Public Class SettingTests
 
     Private Function fncOpenSetting(ByVal frm As frmSK0310, ByRef ar As IAsyncResult) As frmSetting
-        ar = fncFkey(frm, 17)
+        ar = fncFkey(frm, F設定)
         Return fncWaitForm(Of frmSetting)()
     End Function
 

@@ -26,7 +26,7 @@ Public Class StaffTests
     <Fact>
     Public Sub StaffWithoutPassword_IsTaken_AndShownAfterRestart()
         Dim frm As frmSK0310 = fncMain()
-        Dim ar As IAsyncResult = fncFkey(frm, 13)
+        Dim ar As IAsyncResult = fncFkey(frm, F担当)
         subPickStaff(3)
         subUIEnd(ar)
         Assert.Equal("00003 佐藤　次郎", fncStaff(frm))
@@ -38,7 +38,7 @@ Public Class StaffTests
     <Fact>
     Public Sub StaffWithPassword_TakenOnlyWithRightPassword()
         Dim frm As frmSK0310 = fncMain()
-        Dim ar As IAsyncResult = fncFkey(frm, 13)
+        Dim ar As IAsyncResult = fncFkey(frm, F担当)
         subPickStaff(2)
         subPassword("9999")
         Assert.Equal("パスワードが違います。担当者入力できません", fncAnswerMessage())

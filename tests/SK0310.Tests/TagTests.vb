@@ -15,14 +15,14 @@ Public Class TagTests
     ''' <summary>条件をセットして F11 を押し、「発行するタグデータはありません。」を閉じます。</summary>
     Private Sub subSearchNone(ByVal frm As frmSK0310, ByVal strType As String, ByVal strFrom As String, ByVal strTo As String, ByVal strHinban As String)
         subCondition(frm, strType, strFrom, strTo, strHinban)
-        Dim ar As IAsyncResult = fncFkey(frm, 11)
+        Dim ar As IAsyncResult = fncFkey(frm, F検索)
         Assert.Equal("発行するタグデータはありません。", fncAnswerMessage())
         subUIEnd(ar)
     End Sub
 
     Private Sub subSearch(ByVal frm As frmSK0310, ByVal strType As String, ByVal strFrom As String, ByVal strTo As String, ByVal strHinban As String)
         subCondition(frm, strType, strFrom, strTo, strHinban)
-        subUIEnd(fncFkey(frm, 11))
+        subUIEnd(fncFkey(frm, F検索))
     End Sub
 
     Private Function fncGrid(ByVal frm As frmSK0310, ByVal strColumn As String) As String()
@@ -35,12 +35,12 @@ Public Class TagTests
         Dim frm As frmSK0310 = fncMain()
 
         subSearchNone(frm, "1", "100", "100", "ZZZ")
-        Assert.False(fncUI(Function() frm.CntFP.mcntFPintF_FUNC(12)))
+        Assert.False(fncUI(Function() frm.CntFP.mcntFPintF_FUNC(F実行)))
 
         subSearch(frm, "1", "100", "100", "A-")
         Assert.Equal({"A-1001", "A-1002"}, fncGrid(frm, "HINBAN"))
         Assert.Equal({"発注", "発注"}, fncGrid(frm, "DENPNONM"))
-        Assert.True(fncUI(Function() frm.CntFP.mcntFPintF_FUNC(12)))
+        Assert.True(fncUI(Function() frm.CntFP.mcntFPintF_FUNC(F実行)))
     End Sub
 
     <Fact>
@@ -65,7 +65,7 @@ Public Class TagTests
                   frm.dgvTAG.SelectAll()
               End Sub)
 
-        subUIEnd(fncFkey(frm, 12))
+        subUIEnd(fncFkey(frm, F実行))
         subWaitFor(Function() fncPrinted(lngStart).Split("}"c).Length > 4)
 
         Dim strHead As String = "{F00,600,370;JAMSWEET|"
@@ -88,7 +88,7 @@ Public Class TagTests
                   frm.dgvTAG.Rows(0).Cells("Complete").Value = 1
               End Sub)
 
-        Dim ar As IAsyncResult = fncFkey(frm, 1)
+        Dim ar As IAsyncResult = fncFkey(frm, F終了)
         Assert.Equal("[ 完了 ] に指定されているデータを削除します。よろしいですか？　", fncAnswerMessage(DialogResult.Yes))
         subUIEnd(ar)
         Assert.False(fncUI(Function() frm.Visible))
@@ -107,7 +107,7 @@ Public Class TagTests
         Assert.NotEqual("", strExpected)
         subUI(Sub() frm.lblPortNum.Text = "COM9")
 
-        Dim ar As IAsyncResult = fncFkey(frm, 12)
+        Dim ar As IAsyncResult = fncFkey(frm, F実行)
         Assert.Equal(strExpected, fncAnswerMessage())
         subUIEnd(ar)
         subUI(Sub() frm.lblPortNum.Text = "COM1")
