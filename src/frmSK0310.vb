@@ -1059,7 +1059,7 @@ Public Class frmSK0310
     End Sub
 
     Private Sub cboSiire_To_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboSiire_To.SelectionChangeCommitted
-        ' cboSiire_To is bound to gdtbSIIRE at 931, so its index is a row index of that table.
+        ' cboSiire_To is bound to gdtbSIIRE in Timer1_Tick, so its index is a row index of that table.
         txtSiire_To.Text = gdtbSIIRE.Rows(cboSiire_To.SelectedIndex).Item("CD").ToString
         lblSiireNM_To.Text = gdtbSIIRE.Rows(cboSiire_To.SelectedIndex).Item("NM").ToString
         Me.txtSiire_To.Focus()
@@ -1086,7 +1086,7 @@ Public Class frmSK0310
         CntFP.cntsubFP_Disp(5)
     End Sub
 
-    Private Sub DataGridView1_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles dgvTAG.EditingControlShowing
+    Private Sub dgvTAG_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles dgvTAG.EditingControlShowing
         ' The cast holds because KOSU is the only editable text column; SEL and Complete are
         ' checkbox columns.
         TextEditCtrl = CType(e.Control, DataGridViewTextBoxEditingControl)
@@ -1115,7 +1115,7 @@ Public Class frmSK0310
             TextEditCtrl.SelectAll()
         End If
     End Sub
-    Private Sub DataGridView1_CellEndEdit(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvTAG.CellEndEdit
+    Private Sub dgvTAG_CellEndEdit(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvTAG.CellEndEdit
         RemoveHandler TextEditCtrl.KeyPress, AddressOf TextEditCtrl_KeyPress
         RemoveHandler TextEditCtrl.TextChanged, AddressOf TextEditCtrl_TextChanged
     End Sub
@@ -1195,8 +1195,8 @@ Public Class frmSK0310
         End With
         For intI = 0 To dgvTAG.RowCount - 1
             dgCells = dgvTAG.Rows(intI).Cells()
-            ' Rows checked in 完了 get their HDATE updated with the row's copy count. The query at
-            ' 1455 only takes HDATE = 0, so these rows drop out of later searches.
+            ' Rows checked in 完了 get their HDATE updated with the row's copy count. The query of
+            ' fncMakePrintSQL only takes HDATE = 0, so these rows drop out of later searches.
             If CType(dgCells("Complete").Value, Boolean) = True Then
                 gobjTag.mintS_DATE = CInt(dgCells("S_DATE").Value)
                 gobjTag.mintTENPO = CInt(dgCells("TENPO").Value)
