@@ -504,11 +504,9 @@ Public Class frmSK0310
         Dim DlgRet As DialogResult
         Dim dgCells As DataGridViewCellCollection
         Dim intBaudRate, intstat, intI, intKOSU As Integer
-        Dim intRowCnt As Integer
         Dim strMsg As String = ""
         Dim strPortNum As String
         Dim strSendData(12) As String
-        Dim Rtn As Integer
 
         If gblnIni実行chk = True Then
             strMsg = "選択されたタグを発行します。よろしいですか？　"
@@ -541,11 +539,10 @@ Public Class frmSK0310
         CntFP.mcntFPstrMsg = " タグ発行中・・・"
         CntFP.cntsubFP_Disp(5)
         Me.CntFP.Refresh()
-        intRowCnt = 0
 
         ' Only rows whose grid Selected flag is set are sent, not rows whose SEL cell is 1. The
         ' two are kept in step by dgvTAG_CellMouseUp, subDisp_Selected and the F6/F7 handlers.
-        For intI = intRowCnt To dgvTAG.RowCount - 1
+        For intI = 0 To dgvTAG.RowCount - 1
             dgCells = dgvTAG.Rows(intI).Cells()
             'SELビット制御での対応
             If dgvTAG.Rows(intI).Selected = True Then
@@ -569,7 +566,7 @@ Public Class frmSK0310
                     strSendData(5) = "ｲ"
                 End If
                 strSendData(6) = dgCells("KISETUNM").Value.ToString      '季節
-                strSendData(7) = "" & dgCells("NDATE").Value.ToString  '年度
+                strSendData(7) = dgCells("NDATE").Value.ToString  '年度
                 strSendData(8) = dgCells("HINKUBNNM").Value.ToString     '品区分
                 strSendData(9) = dgCells("HINBAN").Value.ToString        'ハッファンコード
                 strSendData(10) = dgCells("JAN").Value.ToString          'JANコード
@@ -603,7 +600,7 @@ Public Class frmSK0310
 
         CntFP.mcntFPstrMsg = ""
         CntFP.cntsubFP_Disp(5)
-        Rtn = fncPortClose()
+        Call fncPortClose()
 
         Me.Cursor = Cursors.Default
         mblnFkeyUse(F中止) = False
@@ -763,7 +760,7 @@ Public Class frmSK0310
             ' A negative argument uses its absolute value as the master number. The sign only
             ' selects the action after the pick: -14 re-checks the staff member.
             If intMaster < 0 Then
-                .mintInMaster = CInt(intMaster * -1)
+                .mintInMaster = intMaster * -1
             Else
                 .mintInMaster = intMaster
             End If
@@ -1152,9 +1149,6 @@ Public Class frmSK0310
 
 
     Private Sub dgvTAG_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvTAG.CellValueChanged
-
-        Dim intColIndex As Integer = e.ColumnIndex
-        Dim intRowIndex As Integer = e.RowIndex
 
     End Sub
 
